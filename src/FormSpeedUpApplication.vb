@@ -52,8 +52,6 @@ Public Class FormSpeedUpApplication
         End Try
         ' Waits 1.5 seconds before finishing, so the progress window stays up at least that long.
         Threading.Thread.Sleep(1500)
-
-        Application.ExitThread()
     End Sub
     ''' <summary>
     ''' Runs as the worker's completion handler and closes the progress window, which returns
