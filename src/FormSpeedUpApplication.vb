@@ -4,7 +4,7 @@ Public Class FormSpeedUpApplication
 
     ''' <summary>
     ''' Set on the UI thread before the worker starts, then read by Files_Defrag on the worker
-    ''' thread.
+    ''' thread, which clears it when the tool cannot be started.
     ''' </summary>
     Dim sFilePath As String
 
@@ -30,15 +30,16 @@ Public Class FormSpeedUpApplication
             ' the message below appears only after the tool has exited.
             FrmProgress.ShowDialog(Me)
 
-            MsgBox("目标软件已进行优化，下次启动及运行时速度将加快。", MsgBoxStyle.Information)
+            If sFilePath <> "" Then MsgBox("目标软件已进行优化，下次启动及运行时速度将加快。", MsgBoxStyle.Information)
         End If
     End Sub
     Private Sub Files_Defrag()
         Try
             Dim p As New Process
             p.StartInfo.FileName = Application.StartupPath & "\contig.exe"
-            ' The path is quoted so that folders with spaces reach the tool as one argument.
-            p.StartInfo.Arguments = " -q -s " & """" & sFilePath & """"
+            ' The path is quoted so that folders with spaces reach the tool as one argument; a
+            ' trailing backslash, as in a drive root, is doubled so that it does not escape the quote.
+            p.StartInfo.Arguments = " -q -s " & """" & sFilePath & If(sFilePath.EndsWith("\"), "\", "") & """"
 
             p.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
             p.Start()
@@ -46,7 +47,9 @@ Public Class FormSpeedUpApplication
             p.Close()
 
         Catch ex As System.ComponentModel.Win32Exception
-            ' Only a failure to start the tool is caught here.
+            ' Only a failure to start the tool is caught here; clearing the path stops the caller
+            ' reporting an optimisation.
+            sFilePath = ""
             MessageBox.Show("文件已被破坏或丢失，请重新安装软件。", "软件提速精灵", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, Nothing)
 
         End Try
@@ -124,8 +127,8 @@ Public Class FormSpeedUpApplication
 
     Private Sub ButtonSpeedupFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSpeedupFolder.Click
         With FolderBrowserDialogSelectFolder
-
-            .ShowDialog()
+            ' A cancelled dialog still holds the earlier folder, so nothing is run.
+            If .ShowDialog() <> DialogResult.OK Then Exit Sub
         End With
 
         If FolderBrowserDialogSelectFolder.SelectedPath <> "" Then
@@ -136,7 +139,7 @@ Public Class FormSpeedUpApplication
             worker.RunWorkerAsync()
 
             FrmProgress.ShowDialog(Me)
-            MsgBox("目录已进行优化。", MsgBoxStyle.Information)
+            If sFilePath <> "" Then MsgBox("目录已进行优化。", MsgBoxStyle.Information)
         End If
     End Sub
 

@@ -15,8 +15,8 @@ Public Class FormSpeedUpApplicationTests
         Return lines(lines.Length - 1)
     End Function
 
-    Private Sub Invoke(ByVal form As FormSpeedUpApplication, ByVal name As String)
-        GetType(FormSpeedUpApplication).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static).Invoke(form, Nothing)
+    Private Sub Invoke(ByVal form As FormSpeedUpApplication, ByVal name As String, ByVal ParamArray args() As Object)
+        GetType(FormSpeedUpApplication).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static).Invoke(form, args)
     End Sub
 
     <Fact>
@@ -41,6 +41,26 @@ Public Class FormSpeedUpApplicationTests
             Invoke(form, "Files_Defrag")
         End Using
         Assert.Equal("contig -q -s " & folder & ": 2 files, 8 bytes", LastLogLine())
+    End Sub
+
+    <Fact>
+    Public Sub CancelledFolderDialogRunsNothingOnTheEarlierFolder()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "earlier " & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(folder)
+        File.Delete(log)
+        Dim timer As New Timer With {.Interval = 100}
+        Using form As New FormSpeedUpApplication()
+            AddHandler timer.Tick, Sub()
+                                       For Each open As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                           If open IsNot form And open.Visible Then open.Close()
+                                       Next
+                                   End Sub
+            form.FolderBrowserDialogSelectFolder.SelectedPath = folder
+            timer.Start()
+            Invoke(form, "ButtonSpeedupFolder_Click", Nothing, EventArgs.Empty)
+            timer.Stop()
+        End Using
+        Assert.False(File.Exists(log))
     End Sub
 
     <Fact>
